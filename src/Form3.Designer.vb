@@ -309,14 +309,14 @@ Partial Class Form3
         'CenterToolStripMenuItem
         '
         Me.CenterToolStripMenuItem.Name = "CenterToolStripMenuItem"
-        Me.CenterToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.CenterToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
         Me.CenterToolStripMenuItem.Size = New System.Drawing.Size(191, 22)
         Me.CenterToolStripMenuItem.Text = "Center"
         '
         'RightToLeftToolStripMenuItem
         '
         Me.RightToLeftToolStripMenuItem.Name = "RightToLeftToolStripMenuItem"
-        Me.RightToLeftToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
+        Me.RightToLeftToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
         Me.RightToLeftToolStripMenuItem.Size = New System.Drawing.Size(191, 22)
         Me.RightToLeftToolStripMenuItem.Text = "Right To Left"
         '

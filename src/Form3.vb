@@ -90,12 +90,11 @@ Public Class Form3
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        ' Any error from the dialog or from SaveFile is skipped, so a failed save shows no
-        ' message.
-        On Error Resume Next
+        ' Cancel saves nothing; an error from the dialog or from SaveFile is shown in a message.
+        On Error GoTo SaveFailed
         SaveFileDialog1.Filter = "Rich Text File(*.rtf)|*.rtf|A Simple Text File (*.txt)|*.txt"
         SaveFileDialog1.FilterIndex = 1
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim dirword As String
         dirword = SaveFileDialog1.FileName
         ' FilterIndex now holds the type the user picked. 2 is the .txt entry, which saves the
@@ -105,13 +104,17 @@ Public Class Form3
         Else
             RichTextBox1.SaveFile(dirword, RichTextBoxStreamType.RichText)
         End If
+        Exit Sub
+SaveFailed:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Save failed")
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        ' The font is applied whatever button closes the dialog. On Cancel, FontDialog1.Font still
-        ' holds its earlier value.
-        FontDialog1.ShowDialog()
-        RichTextBox1.SelectionFont = FontDialog1.Font
+        ' Cancel changes nothing. The selection gets a copy of the dialog's font, because the
+        ' dialog may dispose its font when the next one is picked.
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            RichTextBox1.SelectionFont = New Font(FontDialog1.Font, FontDialog1.Font.Style)
+        End If
         RichTextBox1.Focus()
     End Sub
 
@@ -129,7 +132,7 @@ Public Class Form3
         On Error Resume Next
         ' GetText returns an empty string when the clipboard holds no text, so only the space is
         ' added.
-        RichTextBox1.Text = RichTextBox1.Text & " " & My.Computer.Clipboard.GetText()
+        RichTextBox1.AppendText(" " & My.Computer.Clipboard.GetText())
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
@@ -282,10 +285,10 @@ Public Class Form3
     ''' Runs the same steps as Button5_Click.
     ''' </summary>
     Private Sub FinishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinishToolStripMenuItem.Click
-        On Error Resume Next
+        On Error GoTo SaveFailed
         SaveFileDialog1.Filter = "Rich Text File(*.rtf)|*.rtf|A Simple Text File (*.txt)|*.txt"
         SaveFileDialog1.FilterIndex = 1
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim dirword As String
         dirword = SaveFileDialog1.FileName
         If SaveFileDialog1.FilterIndex = 2 Then
@@ -293,6 +296,9 @@ Public Class Form3
         Else
             RichTextBox1.SaveFile(dirword, RichTextBoxStreamType.RichText)
         End If
+        Exit Sub
+SaveFailed:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Save failed")
     End Sub
 
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
@@ -357,8 +363,9 @@ Public Class Form3
     ''' Runs the same steps as Button11_Click.
     ''' </summary>
     Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontToolStripMenuItem.Click
-        FontDialog1.ShowDialog()
-        RichTextBox1.SelectionFont = FontDialog1.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            RichTextBox1.SelectionFont = New Font(FontDialog1.Font, FontDialog1.Font.Style)
+        End If
         RichTextBox1.Focus()
     End Sub
 

@@ -173,9 +173,12 @@ Public Class DiaryTests
         PickSize("20")
         Page.Button11.PerformClick()
         Assert.AreEqual(20, Page.RichTextBox1.SelectionFont.Size)
+        Page.RichTextBox1.Select(0, 4)
         PickSize("12")
         Page.FontToolStripMenuItem.PerformClick()
         Assert.AreEqual(12, Page.RichTextBox1.SelectionFont.Size)
+        Page.RichTextBox1.Select(5, 5)
+        Assert.DoesNotThrow(Sub() Page.RichTextBox1.SelectionFont.GetHeight(), "the font picked first is still usable")
     End Sub
 
     <Test>
@@ -229,8 +232,16 @@ Public Class DiaryTests
             StringAssert.StartsWith("{\rtf", File.ReadAllText(DiaryFile(i & ".rtf")))
             SaveAs(DiaryFile(i & ".txt"), 1)
             clicks(i)()
+            Reply("Cancel")
+            clicks(i)()
             Assert.AreEqual("Dear diary", File.ReadAllText(DiaryFile(i & ".txt"), Text.Encoding.Unicode).Trim())
         Next
+    End Sub
+
+    ''' <summary>Presses a shortcut in the page: the focused text box hands it on as a key press does.</summary>
+    Private Sub Press(ByVal keys As Keys)
+        Dim key = Message.Create(Page.RichTextBox1.Handle, &H100, New IntPtr(keys And Keys.KeyCode), IntPtr.Zero)
+        GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Page.RichTextBox1, {key, keys})
     End Sub
 
     <Test>
@@ -239,6 +250,8 @@ Public Class DiaryTests
         Page.RichTextBox1.Select(5, 5)
         Page.Button6.PerformClick()
         Assert.AreEqual("diary", Clipboard.GetText())
+        Press(Keys.Control Or Keys.C)
+        Assert.AreEqual(HorizontalAlignment.Left, Page.RichTextBox1.SelectionAlignment, "Ctrl+C is the copy key")
     End Sub
 
     <Test>
@@ -256,8 +269,12 @@ Public Class DiaryTests
     Public Sub CopyFromClipboardAppendsItsText()
         Clipboard.SetText("pasted")
         NewPage("Dear diary")
+        Page.RichTextBox1.Select(0, 4)
+        Page.Button2.PerformClick()
         Page.Button7.PerformClick()
         Assert.AreEqual("Dear diary pasted", Page.RichTextBox1.Text)
+        Page.RichTextBox1.Select(0, 4)
+        Assert.IsTrue(Page.RichTextBox1.SelectionFont.Bold, "the page keeps its formatting")
     End Sub
 
     <Test>
