@@ -248,7 +248,7 @@ SaveFailed:
     ''' <summary>
     ''' Runs the same steps as Button9_Click; a change to the page storage must be made in both.
     ''' </summary>
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+    Private Sub FinishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinishToolStripMenuItem.Click
         Dim answer As Integer
         Dim header As String
         answer = MsgBox("Are you sure you finished?", MsgBoxStyle.YesNo, "Are You Sure?")
@@ -284,7 +284,7 @@ SaveFailed:
     ''' <summary>
     ''' Runs the same steps as Button5_Click.
     ''' </summary>
-    Private Sub FinishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinishToolStripMenuItem.Click
+    Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
         On Error GoTo SaveFailed
         SaveFileDialog1.Filter = "Rich Text File(*.rtf)|*.rtf|A Simple Text File (*.txt)|*.txt"
         SaveFileDialog1.FilterIndex = 1
@@ -301,7 +301,7 @@ SaveFailed:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Save failed")
     End Sub
 
-    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Dim answer1 As Integer
         answer1 = MsgBox("Are you sure you want to quit?!", vbYesNo, "Are you sure?")
         If answer1 = vbYes Then

@@ -225,7 +225,7 @@ Public Class DiaryTests
     <Test>
     Public Sub SaveWritesRichTextOrPlainText()
         NewPage("Dear diary")
-        Dim clicks As Action() = {AddressOf Page.Button5.PerformClick, AddressOf Page.FinishToolStripMenuItem.PerformClick}
+        Dim clicks As Action() = {AddressOf Page.Button5.PerformClick, AddressOf Page.SaveAsToolStripMenuItem.PerformClick}
         For i = 0 To 1
             SaveAs(DiaryFile(i & ".rtf"), 0)
             clicks(i)()
@@ -334,7 +334,7 @@ Public Class DiaryTests
     Public Sub FinishFromTheFileMenuStoresTheFirstPage()
         NewPage("Dear diary")
         Reply("Yes")
-        Page.ExitToolStripMenuItem.PerformClick()
+        Page.FinishToolStripMenuItem.PerformClick()
         Assert.AreEqual("Diary Name: " & Name & vbNewLine & "Pages:1", File.ReadAllText(DiaryFile("diaryinfo.nfo")))
         StringAssert.Contains("Dear diary", File.ReadAllText(DiaryFile("Page1.rtf")))
         Assert.AreEqual({"Page 1"}, Forms.Form2.ListBox1.Items)
@@ -352,7 +352,7 @@ Public Class DiaryTests
         Assert.IsTrue(File.Exists(DiaryFile("Page2.date")))
         NewPage("Third page")
         Reply("Yes")
-        Page.ExitToolStripMenuItem.PerformClick()
+        Page.FinishToolStripMenuItem.PerformClick()
         Assert.AreEqual("Diary Name: " & Name & vbNewLine & "Pages:3", File.ReadAllText(DiaryFile("diaryinfo.nfo")))
         StringAssert.Contains("Third page", File.ReadAllText(DiaryFile("Page3.rtf")))
         Assert.AreEqual({"Page 2", "Page 3"}, Forms.Form2.ListBox1.Items)
@@ -378,7 +378,7 @@ Public Class DiaryTests
         Assert.IsTrue(Forms.Form2.Visible)
         NewPage("Dear diary")
         Reply("Yes")
-        Page.ExitToolStripMenuItem1.PerformClick()
+        Page.ExitToolStripMenuItem.PerformClick()
         Assert.IsTrue(Page.IsDisposed)
         Assert.AreEqual({"diaryinfo.nfo"}, Directory.GetFiles(Path.Combine(Folder, Name)).Select(Function(f) Path.GetFileName(f)))
         Assert.IsEmpty(Forms.Form2.ListBox1.Items)
