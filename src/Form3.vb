@@ -95,14 +95,14 @@ Public Class Form3
         SaveFileDialog1.Filter = "Rich Text File(*.rtf)|*.rtf|A Simple Text File (*.txt)|*.txt"
         SaveFileDialog1.FilterIndex = 1
         If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim dirword As String
-        dirword = SaveFileDialog1.FileName
+        Dim fileName As String
+        fileName = SaveFileDialog1.FileName
         ' FilterIndex now holds the type the user picked. 2 is the .txt entry, which saves the
         ' text alone without formatting.
         If SaveFileDialog1.FilterIndex = 2 Then
-            RichTextBox1.SaveFile(dirword, RichTextBoxStreamType.UnicodePlainText)
+            RichTextBox1.SaveFile(fileName, RichTextBoxStreamType.UnicodePlainText)
         Else
-            RichTextBox1.SaveFile(dirword, RichTextBoxStreamType.RichText)
+            RichTextBox1.SaveFile(fileName, RichTextBoxStreamType.RichText)
         End If
         Exit Sub
 SaveFailed:
@@ -136,9 +136,9 @@ SaveFailed:
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        Dim save As Integer
-        save = MsgBox("Delete all text?", MsgBoxStyle.YesNo, "Are you sure?")
-        If save = vbYes Then
+        Dim answer As Integer
+        answer = MsgBox("Delete all text?", MsgBoxStyle.YesNo, "Are you sure?")
+        If answer = vbYes Then
             RichTextBox1.Text = ""
         End If
     End Sub
@@ -165,13 +165,13 @@ SaveFailed:
                 ' The date is read back from the file so the list shows exactly what was stored.
                 Form2.ListBox2.Items.Add(System.IO.File.ReadAllText(dir & "\" & Form2.Label6.Text & "\Page1.date"))
             Else
-                Dim saveInstr As String
+                Dim position As String
                 Dim number As Integer
-                saveInstr = InStr(conf, "Pages:")
+                position = InStr(conf, "Pages:")
                 ' "Pages:" is 6 characters, so this reads everything after it. For example,
                 ' "...Pages:4" gives 4, and this page is saved as Page5.rtf. If that text does not
                 ' convert to an integer, CInt throws before any file is written.
-                number = CInt(Mid(conf, saveInstr + 6))
+                number = CInt(Mid(conf, position + 6))
                 RichTextBox1.SaveFile(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".rtf", RichTextBoxStreamType.RichText)
                 ' Only the first Len(Label6.Text) + 12 characters are kept, and anything else
                 ' before the Pages entry is dropped on rewrite. For example, a 5-character folder
@@ -195,32 +195,32 @@ SaveFailed:
     ''' treated as not found, because InStr finds an empty string at position 1.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim theword As String
-        Dim word As String
+        Dim oldWord As String
+        Dim newWord As String
         Dim fnd As Integer
-        theword = InputBox("What is the word you want to replace?", "Word")
-        fnd = InStr(RichTextBox1.Text, theword)
-        If fnd = 0 OrElse theword = "" Then
+        oldWord = InputBox("What is the word you want to replace?", "Word")
+        fnd = InStr(RichTextBox1.Text, oldWord)
+        If fnd = 0 OrElse oldWord = "" Then
             MsgBox("Word was not found!", MsgBoxStyle.Information, "Not found...!")
         Else
-            word = InputBox("What is the word you like to be replaced with?", "Word Replace Name")
+            newWord = InputBox("What is the word you like to be replaced with?", "Word Replace Name")
             Do
                 ' InStr positions are 1-based and SelectionStart is 0-based.
                 RichTextBox1.SelectionStart = fnd - 1
-                RichTextBox1.SelectionLength = Len(theword)
-                RichTextBox1.SelectedText = word
+                RichTextBox1.SelectionLength = Len(oldWord)
+                RichTextBox1.SelectedText = newWord
                 ' The search resumes just after the inserted text, so a replacement that contains
                 ' the searched word is not matched again. For example, "a a" with "a" to "bb":
                 ' matches at 1 and then 4, giving "bb bb".
-                fnd = InStr(fnd + Len(word), RichTextBox1.Text, theword)
+                fnd = InStr(fnd + Len(newWord), RichTextBox1.Text, oldWord)
             Loop Until fnd = 0
         End If
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim answer1 As Integer
-        answer1 = MsgBox("Are you sure you want to quit?!", vbYesNo, "Are you sure?")
-        If answer1 = vbYes Then
+        Dim answer As Integer
+        answer = MsgBox("Are you sure you want to quit?!", vbYesNo, "Are you sure?")
+        If answer = vbYes Then
             Me.Close()
             Form2.Show()
         End If
@@ -262,10 +262,10 @@ SaveFailed:
                 System.IO.File.WriteAllText(dir & "\" & Form2.Label6.Text & "\Page1.date", My.Computer.Clock.LocalTime.Date)
                 Form2.ListBox2.Items.Add(System.IO.File.ReadAllText(dir & "\" & Form2.Label6.Text & "\Page1.date"))
             Else
-                Dim saveInstr As String
+                Dim position As String
                 Dim number As Integer
-                saveInstr = InStr(conf, "Pages:")
-                number = CInt(Mid(conf, saveInstr + 6))
+                position = InStr(conf, "Pages:")
+                number = CInt(Mid(conf, position + 6))
                 RichTextBox1.SaveFile(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".rtf", RichTextBoxStreamType.RichText)
                 header = Mid(conf, 1, Len(Form2.Label6.Text) + 12)
                 conf = ""
@@ -289,12 +289,12 @@ SaveFailed:
         SaveFileDialog1.Filter = "Rich Text File(*.rtf)|*.rtf|A Simple Text File (*.txt)|*.txt"
         SaveFileDialog1.FilterIndex = 1
         If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim dirword As String
-        dirword = SaveFileDialog1.FileName
+        Dim fileName As String
+        fileName = SaveFileDialog1.FileName
         If SaveFileDialog1.FilterIndex = 2 Then
-            RichTextBox1.SaveFile(dirword, RichTextBoxStreamType.UnicodePlainText)
+            RichTextBox1.SaveFile(fileName, RichTextBoxStreamType.UnicodePlainText)
         Else
-            RichTextBox1.SaveFile(dirword, RichTextBoxStreamType.RichText)
+            RichTextBox1.SaveFile(fileName, RichTextBoxStreamType.RichText)
         End If
         Exit Sub
 SaveFailed:
@@ -302,9 +302,9 @@ SaveFailed:
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        Dim answer1 As Integer
-        answer1 = MsgBox("Are you sure you want to quit?!", vbYesNo, "Are you sure?")
-        If answer1 = vbYes Then
+        Dim answer As Integer
+        answer = MsgBox("Are you sure you want to quit?!", vbYesNo, "Are you sure?")
+        If answer = vbYes Then
             Me.Close()
             Form2.Show()
         End If
@@ -373,20 +373,20 @@ SaveFailed:
     ''' Runs the same steps as Button3_Click.
     ''' </summary>
     Private Sub ReplaceWordsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReplaceWordsToolStripMenuItem.Click
-        Dim theword As String
-        Dim word As String
+        Dim oldWord As String
+        Dim newWord As String
         Dim fnd As Integer
-        theword = InputBox("What is the word you want to replace?", "Word")
-        fnd = InStr(RichTextBox1.Text, theword)
-        If fnd = 0 OrElse theword = "" Then
+        oldWord = InputBox("What is the word you want to replace?", "Word")
+        fnd = InStr(RichTextBox1.Text, oldWord)
+        If fnd = 0 OrElse oldWord = "" Then
             MsgBox("Word was not found!", MsgBoxStyle.Information, "Not found...!")
         Else
-            word = InputBox("What is the word you like to be replaced with?", "Word Replace Name")
+            newWord = InputBox("What is the word you like to be replaced with?", "Word Replace Name")
             Do
                 RichTextBox1.SelectionStart = fnd - 1
-                RichTextBox1.SelectionLength = Len(theword)
-                RichTextBox1.SelectedText = word
-                fnd = InStr(fnd + Len(word), RichTextBox1.Text, theword)
+                RichTextBox1.SelectionLength = Len(oldWord)
+                RichTextBox1.SelectedText = newWord
+                fnd = InStr(fnd + Len(newWord), RichTextBox1.Text, oldWord)
             Loop Until fnd = 0
         End If
     End Sub
