@@ -165,7 +165,7 @@ SaveFailed:
                 ' The date is read back from the file so the list shows exactly what was stored.
                 Form2.ListBox2.Items.Add(System.IO.File.ReadAllText(dir & "\" & Form2.Label6.Text & "\Page1.date"))
             Else
-                Dim position As String
+                Dim position As Integer
                 Dim number As Integer
                 position = InStr(conf, "Pages:")
                 ' "Pages:" is 6 characters, so this reads everything after it. For example,
@@ -177,10 +177,9 @@ SaveFailed:
                 ' before the Pages entry is dropped on rewrite. For example, a 5-character folder
                 ' name keeps 17 characters.
                 header = Mid(conf, 1, Len(Form2.Label6.Text) + 12)
-                conf = ""
                 conf = header & vbNewLine & "Pages:" & (number + 1)
                 System.IO.File.WriteAllText(dir & "\" & Form2.Label6.Text & "\diaryinfo.nfo", conf)
-                Form2.ListBox1.Items.Add(("Page " & (number + 1)))
+                Form2.ListBox1.Items.Add("Page " & (number + 1))
                 System.IO.File.WriteAllText(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".date", My.Computer.Clock.LocalTime.Date)
                 Form2.ListBox2.Items.Add(System.IO.File.ReadAllText(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".date"))
 
@@ -262,16 +261,15 @@ SaveFailed:
                 System.IO.File.WriteAllText(dir & "\" & Form2.Label6.Text & "\Page1.date", My.Computer.Clock.LocalTime.Date)
                 Form2.ListBox2.Items.Add(System.IO.File.ReadAllText(dir & "\" & Form2.Label6.Text & "\Page1.date"))
             Else
-                Dim position As String
+                Dim position As Integer
                 Dim number As Integer
                 position = InStr(conf, "Pages:")
                 number = CInt(Mid(conf, position + 6))
                 RichTextBox1.SaveFile(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".rtf", RichTextBoxStreamType.RichText)
                 header = Mid(conf, 1, Len(Form2.Label6.Text) + 12)
-                conf = ""
                 conf = header & vbNewLine & "Pages:" & (number + 1)
                 System.IO.File.WriteAllText(dir & "\" & Form2.Label6.Text & "\diaryinfo.nfo", conf)
-                Form2.ListBox1.Items.Add(("Page " & (number + 1)))
+                Form2.ListBox1.Items.Add("Page " & (number + 1))
                 System.IO.File.WriteAllText(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".date", My.Computer.Clock.LocalTime.Date)
                 Form2.ListBox2.Items.Add(System.IO.File.ReadAllText(dir & "\" & Form2.Label6.Text & "\Page" & (number + 1) & ".date"))
 
